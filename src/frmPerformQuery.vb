@@ -544,8 +544,13 @@ Public Class FrmPerformQuery
         End Try
     End Sub
     Public Function CheckExcelInstalled() As Boolean
-        Dim xlApp As Type = Type.GetTypeFromProgID("Excel.Application")
-        If xlApp Is Nothing Then Return False
+        Try
+            Dim xlApp As Type = Type.GetTypeFromProgID("Excel.Application")
+            If xlApp Is Nothing Then Return False
+        Catch ex As NotImplementedException
+            'No COM (Mono): ask for the application itself.
+            Return CreateObject("Excel.Application") IsNot Nothing
+        End Try
         Return True
     End Function
     Public Sub EmptyDatasets()

@@ -36,7 +36,7 @@ Namespace My
 
         'Connection to the server's results database.
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("Server=127.0.0.1;Port=3306;Database=benchmark;User ID=benchmark_ro;Password=benchmark_ro")>
+         Global.System.Configuration.DefaultSettingValueAttribute("Server=127.0.0.1;Port=3306;Database=benchmark;User ID=benchmark_ro;Password=benchmark_ro;Pooling=false")>
         Public ReadOnly Property ConnectString() As String
             Get
                 Return CType(Me("ConnectString"), String)

@@ -33,7 +33,7 @@ Public Class ExcelWorksheets
     Public ReadOnly Sheets As New List(Of ExcelWorksheet)
 
     Public Function Add() As ExcelWorksheet
-        Sheets.Add(New ExcelWorksheet With {.Name = "Sheet" & (Sheets.Count + 1)})
+        Sheets.Add(New ExcelWorksheet)
         Return Sheets.Last
     End Function
 End Class

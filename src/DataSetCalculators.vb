@@ -163,14 +163,6 @@ Module DataSetCalculators
                             Exit For
                         End If
 
-                        ' This check runs before the interpolation below, so a figure above the
-                        ' largest value gets rank m-1, as does one whose next higher value is the
-                        ' last row. Per therefore tops out at (m-1)*100/m, e.g. 80 for m = 5.
-                        If i >= m - 1 Then
-                            arr = m - 1
-                            Exit For
-                        End If
-
                         ' Between two values the rank is interpolated, e.g. sorted 10,20,30,40
                         ' with own figure 15 gives 0 + 5/10 = 0.5, Per = Math.Round(12.5) = 12,
                         ' since halves round to even.
@@ -181,6 +173,14 @@ Module DataSetCalculators
                             Dim arrLoD As Double = D4 - arrLo
                             Dim arrpart = arrLoD / arrLoHi
                             arr = i - 1 + arrpart
+                            Exit For
+                        End If
+
+                        ' This check runs after the interpolation above, so only a figure above
+                        ' the largest value gets rank m-1. Per therefore tops out at
+                        ' (m-1)*100/m, e.g. 80 for m = 5.
+                        If i >= m - 1 Then
+                            arr = m - 1
                             Exit For
                         End If
 
@@ -381,8 +381,8 @@ Module DataSetCalculators
                     If bRank Then
 
 
-                        ' This comparison is exact, so case must match.
-                        If LastVendor = DataSetVendor Then
+                        ' Matched without regard to case, as the grouping is.
+                        If LastVendor.ToUpper = DataSetVendor.ToUpper Then
                             Arow.Item("YourData") = CDbl(DataSetRating)
                         End If
 

@@ -35,6 +35,7 @@ Public Class CalculatorTests
 
     <Theory>
     <InlineData(15, "12")>
+    <InlineData(35, "62")>
     <InlineData(5, "0")>
     <InlineData(99, "75")>
     Public Sub RankInterpolatesBetweenValuesAndStaysWithinRange(own As Integer, per As String)
@@ -95,6 +96,13 @@ Public Class CalculatorTests
         Assert.Equal(2, summary.Rows.Count)
         Assert.Equal({"acme rx", "3.5", "2", "4", "", "", "", "3"}, Cells(summary.Rows(0)))
         Assert.Equal({"Best Rx", "4.5", "4.5", "4.5", "4", "", "", "1"}, Cells(summary.Rows(1)))
+        GV.VendorsDataSet.Tables.Clear()
+
+        'The member's vendor in another case than its group's name still gets its own rating.
+        Dim table = VendorTable()
+        table.Rows(0).Item("cPharmacyVendor") = "Acme Rx"
+        DataSetCalculators.CalcVendors(table)
+        Assert.Equal("4", Cells(GV.VendorsDataSet.Tables("cPharmacyVendor").Rows(0))(4))
         GV.VendorsDataSet.Tables.Clear()
     End Sub
 End Class

@@ -28,7 +28,7 @@ Module BuildSQL
                 If SearchString.Contains("<>") Then 'Check for <>
                     MathSymbol = "<>"
                 Else
-                    If SearchString.Contains(" LIKE ") Then 'Check for LIKE
+                    If SearchString.ToUpper.Contains(" LIKE ") Then 'Check for LIKE
                         MathSymbol = " LIKE "
                     Else
                         If SearchString.Contains(">=") Then 'Check for >=
@@ -51,7 +51,8 @@ Module BuildSQL
                     End If
                 End If
 
-                Dim SplitString As String() = Split(.Text, MathSymbol)
+                Dim SplitString As String() = Split(.Text, MathSymbol, , CompareMethod.Text)
+                ReDim Preserve SplitString(1) 'Without an operator the second part is empty.
 
                 'Custom Search Term Language
                 'Replace "<>" with " Not Equal "
@@ -83,7 +84,7 @@ Module BuildSQL
         cSQL = cSQL.Replace("%", "%25")
 
         'Convert " ' " into " \'" to account for 'd in names and the like
-        cSQL = cSQL.Replace("'", "\\'")
+        cSQL = cSQL.Replace("'", "\'")
 
         'Convert quotes into apostrophes
         cSQL = cSQL.Replace("""", "'")
@@ -97,6 +98,7 @@ Module BuildSQL
         If QueryEngBuilder.Length <> 0 Then
             QueryEngBuilder = QueryEngBuilder.Remove(0, 1)
             QueryEngBuilder = QueryEngBuilder.Append("_")
+            cQueryEng = QueryEngBuilder.ToString
         End If
 
         cQueryEng = cQueryEng.Replace("%20", "_")

@@ -2,9 +2,9 @@ Module DataSetCalculators
 
     Public Sub CalcPart(ByRef ResultDT As DataTable)
 
-        ' Row 0 feeds YourData and the last row feeds Mod.
+        ' Row 0 feeds YourData and the last row feeds Mod; the rows between are ranked.
         Dim nGMPColumn As Integer = ResultDT.Rows.Count - 1
-        Dim nRowOldCount As Integer = ResultDT.Rows.Count - 1 'To remove blank record created when ouery is Run SP CreateRecord used to check user login
+        Dim nRowOldCount As Integer = ResultDT.Rows.Count - 2 'To remove blank record created when ouery is Run SP CreateRecord used to check user login
 
 
         'resultdt is like parts_w_benchmark

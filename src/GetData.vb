@@ -7,10 +7,13 @@ Module GetData
 
         ' Update the Query display in the interface.
         cQueryParm = Replace(cQueryParm, "%", "%25")
-        cQueryParm = Replace(cQueryParm, "'", "\\'")
+        cQueryParm = Replace(cQueryParm, "\", "\\")
+        cQueryParm = Replace(cQueryParm, "'", "\'")
         cQueryParm = Replace(cQueryParm, Chr(34), "'")
         cQueryParm = Replace(cQueryParm, "&", "%26")
         cQueryParm = Replace(cQueryParm, " ", "%20")
+        cQueryParm = Replace(cQueryParm, "+", "%2B")
+        cQueryParm = Replace(cQueryParm, "#", "%23")
 
         cQueryEng = Replace(cQueryEng, "%20", "_")
         cQueryEng = Replace(cQueryEng, " ", "_")
@@ -29,7 +32,7 @@ Module GetData
     Private Sub BuildGeneralOptions()
         ' Handle the combo boxes
         For Each cbo In FrmQuery.tabGeneral.Controls.OfType(Of ComboBox)()
-            Dim sValue = cbo.Text
+            Dim sValue = Replace(cbo.Text, Chr(34), Chr(34) & Chr(34))
             If Not String.IsNullOrEmpty(sValue) Then
 
                 Select Case cbo.Name
@@ -129,7 +132,7 @@ Module GetData
         If Not String.IsNullOrEmpty(FrmQuery.txtcSpecialGroup.Text) Then
             Dim sSpecial = FrmQuery.txtcSpecialGroup.Text
             cSpecialGroup = sSpecial
-            cQueryParm = cQueryParm & " AND cSpecialGroup LIKE " & Chr(34) & "%," & sSpecial & ",%" & Chr(34)
+            cQueryParm = cQueryParm & " AND cSpecialGroup LIKE " & Chr(34) & "%," & Replace(sSpecial, Chr(34), Chr(34) & Chr(34)) & ",%" & Chr(34)
             cQueryEng = cQueryEng & "_SGroup=" & sSpecial
         End If
 
@@ -137,7 +140,7 @@ Module GetData
     Private Sub BuildVendorOptions()
         'Handle the combo boxes
         For Each cbo In FrmQuery.tabVendor.Controls.OfType(Of ComboBox)()
-            Dim sValue = cbo.Text
+            Dim sValue = Replace(cbo.Text, Chr(34), Chr(34) & Chr(34))
             If Not String.IsNullOrEmpty(sValue) Then
 
                 Select Case cbo.Name
@@ -197,7 +200,7 @@ Module GetData
     Private Sub BuildModelOptions()
         'Handle the combo boxes
         For Each cbo In FrmQuery.tabModel.Controls.OfType(Of ComboBox)()
-            Dim sValue = cbo.Text
+            Dim sValue = Replace(cbo.Text, Chr(34), Chr(34) & Chr(34))
             If Not String.IsNullOrEmpty(sValue) Then
 
                 Select Case cbo.Name

@@ -197,7 +197,7 @@ Public Class FrmPerformQuery
         shpServer.Refresh()
     End Sub
     Public Sub CheckPassword(ByRef bContinue As Boolean)
-        cURL = cServer & "/" & cVersion & "/CkPw_" & cResultPgm & ".php?User=" & cMVIIDtarget & "&Pw=" & cMVIpassWord &
+        cURL = cServer & "/" & cVersion & "/CkPw_" & cResultPgm & ".php?User=" & Uri.EscapeDataString(cMVIIDtarget) & "&Pw=" & Uri.EscapeDataString(cMVIpassWord) &
                "&Version=" & sVersion
         GetHTMLString()
         If lShowDebug Then
@@ -288,8 +288,8 @@ Public Class FrmPerformQuery
         'psuedo-random code. Must be different for each request to Get_Results.php. 
         'Its purpose is to name the Data Base file.
         'Users will make repeated requests, and each times data base must be different.
-        cURL = cServer & "/" & cVersion & "/Result_" & cResultPgm & ".php?User=" & cMVIIDtarget & "&Pw=" & cMVIpassWord & _
-               "&Region=" & cRegion & "&Sec=" & Trim(Str(iSecond)) & "&Query=" & cQueryParm & "&Version=" & sVersion
+        cURL = cServer & "/" & cVersion & "/Result_" & cResultPgm & ".php?User=" & Uri.EscapeDataString(cMVIIDtarget) & "&Pw=" & Uri.EscapeDataString(cMVIpassWord) & _
+               "&Region=" & Uri.EscapeDataString(cRegion) & "&Sec=" & Trim(Str(iSecond)) & "&Query=" & cQueryParm & "&Version=" & sVersion
         GetHTMLString()
 
         If lShowDebug Then Call ShowDiag()
@@ -349,7 +349,7 @@ Public Class FrmPerformQuery
 
         'Show the first numbers counting down.
         With labResultsCnt
-            .Text = "6"
+            .Text = "7"
             .Parent = shpResults
             .BackColor = Color.Transparent
             .BringToFront()
@@ -391,6 +391,10 @@ Public Class FrmPerformQuery
         table = cDBname & "HH"
         sqlstatement = $"SELECT * FROM {table} WHERE cMVIID = @MVIID ORDER BY cPassWd;"
         count = DoMySQL(mysqlConn, sqlstatement, table)
+
+        If count > 0 Then
+            Return (count)
+        End If
 
         'Updating Graphic
         CountDown(labResultsCnt)
@@ -485,7 +489,8 @@ Public Class FrmPerformQuery
         End Try
 
         If bypass = False Then
-            Select Case CInt(mariaDataTable.Rows(0).Item("cPassWd").ToString)
+            'No row for the member counts as no hospice.
+            Select Case If(mariaDataTable.Rows.Count = 0, 0, CInt(mariaDataTable.Rows(0).Item("cPassWd").ToString))
                 Case Is >= 3
                     mariaDataTable.TableName = table
                     ResultsDataSet.Tables.Add(mariaDataTable)
@@ -520,8 +525,8 @@ Public Class FrmPerformQuery
         FrmQuery.Refresh()
     End Sub
     Public Sub DeleteResults()
-        cURL = cServer & "/" & cVersion & "/DeleteResult_" & cResultPgm & ".php?User=" & cMVIIDtarget & "&Pw=" &
-               cMVIpassWord
+        cURL = cServer & "/" & cVersion & "/DeleteResult_" & cResultPgm & ".php?User=" & Uri.EscapeDataString(cMVIIDtarget) & "&Pw=" &
+               Uri.EscapeDataString(cMVIpassWord)
         GetHTMLString()
     End Sub
     Public Sub GetHTMLString()

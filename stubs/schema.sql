@@ -13,6 +13,7 @@ CREATE TABLE members (
 INSERT INTO members VALUES
   ('H001', 'bench01', '2099-12-31', ',G1,G2,'),
   ('H002', 'bench02', '2020-06-30', ','),
+  ('H003', 'pass&word 3', '2099-12-31', ','),
   ('DEMO', 'demo', '2099-12-31', ',');
 
 -- One row a hospice, with the columns that the program's criteria name.

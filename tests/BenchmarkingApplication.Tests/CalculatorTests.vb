@@ -61,6 +61,7 @@ Public Class CalculatorTests
 
         'Mod comes from the model row, which is not ranked.
         table.Rows(5).Item("fADC") = 50
+        table.Rows(6).Item("fHospiceCount") = 1
         DataSetCalculators.CalcPart(table)
         summary = GV.ProcessedDataSet.Tables("M24_0_0")
         Assert.Equal({"fADC", "30", "10", "50", "25", "30", "33", "5", "5"}, Cells(summary.Rows(1)))

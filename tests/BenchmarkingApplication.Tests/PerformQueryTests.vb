@@ -71,6 +71,8 @@ Public Class StepTests
         Dim ok As Boolean
         perform.ResetResults(ok)
         Assert.True(ok)
+        'No result rows at all for the member.
+        Assert.Equal(4, perform.GetResults())
         perform.PerformQuery(ok)
         Assert.True(ok)
 
@@ -87,6 +89,14 @@ Public Class StepTests
             conn.Open()
             Assert.Equal(2, perform.DoMySQL(conn, "SELECT cPassWd FROM members", "members"))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeleteResultsSendsThePasswordAsTyped()
+        GV.cMVIIDtarget = "H003"
+        GV.cMVIpassWord = "pass&word 3"
+        perform.DeleteResults()
+        Assert.Contains("delete.", GV.cHTML)
     End Sub
 
     <Fact>

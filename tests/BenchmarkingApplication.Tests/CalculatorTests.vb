@@ -1,4 +1,4 @@
-'Job 4: the benchmarks that DataSetCalculators computes from the result tables.
+'The benchmarks that DataSetCalculators computes from the result tables.
 Public Class CalculatorTests
     'A result table: row 0 the member's own figure, then the hospices, the model row last.
     Friend Shared Function ResultTable(own As Object, values As Object(), Optional model As Object = Nothing) As DataTable

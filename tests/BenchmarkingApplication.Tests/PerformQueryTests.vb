@@ -1,4 +1,4 @@
-'Jobs 3 and 5: the query run against the stand-in server and database (stubs/start.sh starts
+'The query run against the stand-in server and database (stubs/start.sh starts
 'them), and the Excel workbook built through the Excel stand-in.
 Public Class PerformQueryTests
     Private Shared Function Workbook(name As String) As String()

@@ -1,4 +1,4 @@
-'Jobs 1 and 2: the main window, and the query that GetData builds from its criteria.
+'The main window, and the query that GetData builds from its criteria.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class QueryTests

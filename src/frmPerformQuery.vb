@@ -64,9 +64,9 @@ Public Class FrmPerformQuery
             cResultName = "M" 'Results Database names
             cResultPgm = "M" 'Perform Query & Get Results php
         End If
-        cDBname &= "24_0_0"
-        cResultName &= "24_0_0"
-        cResultPgm &= "24_0_0"
+        cDBname &= cVersion
+        cResultName &= cVersion
+        cResultPgm &= cVersion
 
         'Check if they may run this report.
         continue_ = GetData.BuildSQLString(lShowDebug)
@@ -357,7 +357,7 @@ Public Class FrmPerformQuery
             .Refresh()
         End With
         'Connect to the MySQLserver... to get MySQL.
-        Dim mysqlConn = New MySqlConnection(cConnectString.ToString)
+        Dim mysqlConn = New MySqlConnection(cConnectString)
 
         '----Start SQL Activity.----
         mysqlConn.Open()
@@ -444,7 +444,7 @@ Public Class FrmPerformQuery
     End Function  'Get Results
 
     Public Function CheckSQLConnection() As Boolean
-        Dim mysqlConn = New MySqlConnection(cConnectString.ToString)
+        Dim mysqlConn = New MySqlConnection(cConnectString)
 
         Try
             mysqlConn.Open()
@@ -510,7 +510,7 @@ Public Class FrmPerformQuery
     End Function
     Public Sub CountDown(lbl As Label)
         lbl.Text = CInt(lbl.Text) - 1
-        If lbl.Text = CStr(9) Then
+        If lbl.Text = "9" Then
             Me.Refresh()
         Else
             lbl.Refresh()
@@ -536,8 +536,7 @@ Public Class FrmPerformQuery
                 cHTML = webClient.DownloadString(myUrl)
             End Using
         Catch x As Exception
-            Dim hr As Integer = x.HResult
-            If hr = &H80131509 Then
+            If x.HResult = &H80131509 Then
                 If InStr(x.Message, "relationship for the SSL/TLS") > 1 = True Then
                     cHTML = String.Empty
                 Else

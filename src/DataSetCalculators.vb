@@ -3,7 +3,7 @@ Module DataSetCalculators
     Public Sub CalcPart(ByRef ResultDT As DataTable)
 
         ' Row 0 feeds YourData and the last row feeds Mod; the rows between are ranked.
-        Dim nGMPColumn As Integer = ResultDT.Rows.Count - 1
+        Dim nModelRow As Integer = ResultDT.Rows.Count - 1
         Dim nRowOldCount As Integer = ResultDT.Rows.Count - 2 'To remove blank record created when ouery is Run SP CreateRecord used to check user login
 
 
@@ -42,8 +42,7 @@ Module DataSetCalculators
                         YourData = False
                     End If
 
-                    Dim myarray(5) As String
-                    myarray = CalculatePercentile(ResultDT, CName, YourData, nRowOldCount)
+                    Dim myarray As String() = CalculatePercentile(ResultDT, CName, YourData, nRowOldCount)
 
                     summaryrow("Median") = myarray(0)
                     summaryrow("10th") = myarray(1)
@@ -52,7 +51,7 @@ Module DataSetCalculators
                     summaryrow("Count") = myarray(4)
                     summaryrow("LocationCount") = myarray(5)
 
-                    summaryrow("Mod") = ResultDT.Rows(nGMPColumn).Item(CName).ToString
+                    summaryrow("Mod") = ResultDT.Rows(nModelRow).Item(CName).ToString
 
                 Catch ex As Exception
 
@@ -80,7 +79,7 @@ Module DataSetCalculators
         ' RowOldCount is the row count before it was updated. It is used to remove the drill down summary records
 
         Dim arrCalc2(5) As String
-        Dim D4 As Double
+        Dim OwnFigure As Double
 
 
         Dim RankDT As New DataTable
@@ -119,16 +118,16 @@ Module DataSetCalculators
             arrCalc2(4) = CStr(m)  'count
             arrCalc2(5) = RankDT.Compute("sum(Locations)", Nothing).ToString 'LocationCount
             If ResultDT.Rows(0).Item(cColumnName).ToString <> String.Empty Then
-                D4 = CDbl(ResultDT.Rows(0).Item(cColumnName).ToString)
+                OwnFigure = CDbl(ResultDT.Rows(0).Item(cColumnName).ToString)
             End If
 
             If bRank = True Then
                 Dim arrLo, arr, arrHi As Double
                 Dim i As Integer
 
-                ' A figure below every value ranks 0. An empty own figure leaves D4 at 0 and is
+                ' A figure below every value ranks 0. An empty own figure is left at 0 and is
                 ' ranked as 0.
-                If D4 < CDbl(RankDT.Rows(0).Item("Calculations").ToString) Then
+                If OwnFigure < CDbl(RankDT.Rows(0).Item("Calculations").ToString) Then
                     'would(n-1)to percentile then be missing value
                     arr = 0
                 Else
@@ -141,7 +140,7 @@ Module DataSetCalculators
                         ' On an exact match the rank is the index of the first equal value plus
                         ' 0.5 for each further equal value, e.g. sorted 1,2,2,2,5 with own figure
                         ' 2 gives 1 + 0.5 + 0.5 = 2, so Per = 40.
-                        If arrts = D4 Then
+                        If arrts = OwnFigure Then
                             ' the value is first of its kind in 0 based datatable
                             arr = i
                             i += 1
@@ -150,7 +149,7 @@ Module DataSetCalculators
                             If i <= m - 1 Then
 
                                 Do
-                                    If i <= m - 1 And D4 = CDbl(RankDT.Rows(i).Item("Calculations").ToString) Then
+                                    If i <= m - 1 And OwnFigure = CDbl(RankDT.Rows(i).Item("Calculations").ToString) Then
                                         arr += 0.5
                                         i += 1
                                     Else
@@ -166,11 +165,11 @@ Module DataSetCalculators
                         ' Between two values the rank is interpolated, e.g. sorted 10,20,30,40
                         ' with own figure 15 gives 0 + 5/10 = 0.5, Per = Math.Round(12.5) = 12,
                         ' since halves round to even.
-                        If arrts > D4 Then
+                        If arrts > OwnFigure Then
                             arrLo = CDbl(RankDT.Rows(i - 1).Item("Calculations").ToString)
                             arrHi = CDbl(RankDT.Rows(i).Item("Calculations").ToString)
                             Dim arrLoHi As Double = arrHi - arrLo
-                            Dim arrLoD As Double = D4 - arrLo
+                            Dim arrLoD As Double = OwnFigure - arrLo
                             Dim arrpart = arrLoD / arrLoHi
                             arr = i - 1 + arrpart
                             Exit For
@@ -194,10 +193,10 @@ Module DataSetCalculators
             ' If p*m is whole, average the sorted rows at p*m-1 and p*m, else take the row at its
             ' whole part. For m = 10 the median averages rows 4 and 5, 10th rows 0 and 1, 90th
             ' rows 8 and 9. For m = 5 they are rows 2, 0 and 4.
-            Dim D5 As Double
-            D5 = 0.5 * m
-            Dim Frac As Double = D5 Mod 1
-            Dim myint As Integer = D5 - Frac
+            Dim Position As Double
+            Position = 0.5 * m
+            Dim Frac As Double = Position Mod 1
+            Dim myint As Integer = Position - Frac
 
 
             If Frac = 0 Then
@@ -209,9 +208,9 @@ Module DataSetCalculators
                 arrCalc2(0) = RankDT.Rows(myint).Item("Calculations").ToString
             End If
 
-            D5 = 0.1 * m
-            Frac = D5 Mod 1
-            myint = D5 - Frac
+            Position = 0.1 * m
+            Frac = Position Mod 1
+            myint = Position - Frac
             If Frac = 0 Then
                 Dim arrLo, arrHi As Double
                 arrLo = CDbl(RankDT.Rows(myint - 1).Item("Calculations").ToString)
@@ -221,9 +220,9 @@ Module DataSetCalculators
                 arrCalc2(1) = RankDT.Rows(myint).Item("Calculations").ToString
             End If
 
-            D5 = 0.9 * m
-            Frac = D5 Mod 1
-            myint = D5 - Frac
+            Position = 0.9 * m
+            Frac = Position Mod 1
+            myint = Position - Frac
             If Frac = 0 Then
                 Dim arrLo, arrHi As Double
                 arrLo = CDbl(RankDT.Rows(myint - 1).Item("Calculations").ToString)
@@ -241,7 +240,7 @@ Module DataSetCalculators
 
     Public Sub CalcVendors(ByRef ResultDT As DataTable)
 
-        Dim nGMPColumn As Integer = ResultDT.Rows.Count - 1
+        Dim nModelRow As Integer = ResultDT.Rows.Count - 1
 
         ' Remove throws if either column is absent. The columns are removed before the loop
         ' because changing the collection while enumerating it breaks the For Each.
@@ -261,17 +260,17 @@ Module DataSetCalculators
 
                     ' The rating column must sit directly after its c column. A c column in last
                     ' place throws here and is only logged.
-                    Dim Ctype2 As String = ResultDT.Columns(MyDataColumn.Ordinal + 1).ColumnName
+                    Dim RatingColumn As String = ResultDT.Columns(MyDataColumn.Ordinal + 1).ColumnName
 
                     Dim YourData As Boolean = True
-                    If ResultDT.Rows(0).Item(CName).ToString = String.Empty Or ResultDT.Rows(0).Item(Ctype2).ToString = String.Empty Then
+                    If ResultDT.Rows(0).Item(CName).ToString = String.Empty Or ResultDT.Rows(0).Item(RatingColumn).ToString = String.Empty Then
                         YourData = False
                     End If
 
                     Dim Counts As Integer = ResultDT.Compute("count(" & CName & ")", Nothing).ToString
 
                     ' Rows 1 through the last row are ranked.
-                    Call VendorCalculatePercentile(ResultDT, CName, Ctype2, YourData, nGMPColumn)
+                    Call VendorCalculatePercentile(ResultDT, CName, RatingColumn, YourData, nModelRow)
 
                 Catch ex As Exception
 
@@ -350,7 +349,7 @@ Module DataSetCalculators
             Dim Arow As DataRow
 
             Dim i As Integer = 0
-            Dim Lastvendor As String = RankDT.Rows(0).Item("Vendor").ToString
+            Dim LastVendor As String = RankDT.Rows(0).Item("Vendor").ToString
             Dim VendorDT As New DataTable
             VendorDT.Columns.Add("Vendor", GetType(String))
             VendorDT.Columns.Add("Rating", GetType(Double))
@@ -386,10 +385,10 @@ Module DataSetCalculators
                             Arow.Item("YourData") = CDbl(DataSetRating)
                         End If
 
-                        Dim D5 As Double
-                        D5 = 0.5 * tcount
-                        Dim Frac As Double = D5 Mod 1
-                        Dim myint As Integer = D5 - Frac
+                        Dim Position As Double
+                        Position = 0.5 * tcount
+                        Dim Frac As Double = Position Mod 1
+                        Dim myint As Integer = Position - Frac
 
                         Dim arrLo, arrHi As Double
 
@@ -401,9 +400,9 @@ Module DataSetCalculators
                             Arow.Item("Median") = CDbl(VendorDT.Rows(myint).Item("Rating").ToString)
                         End If
 
-                        D5 = 0.1 * tcount
-                        Frac = D5 Mod 1
-                        myint = D5 - Frac
+                        Position = 0.1 * tcount
+                        Frac = Position Mod 1
+                        myint = Position - Frac
                         If Frac = 0 Then
                             arrLo = CDbl(VendorDT.Rows(myint - 1).Item("Rating").ToString)
                             arrHi = CDbl(VendorDT.Rows(myint).Item("Rating").ToString)
@@ -412,9 +411,9 @@ Module DataSetCalculators
                             Arow.Item("10th") = CDbl(VendorDT.Rows(myint).Item("Rating").ToString)
                         End If
 
-                        D5 = 0.9 * tcount
-                        Frac = D5 Mod 1
-                        myint = D5 - Frac
+                        Position = 0.9 * tcount
+                        Frac = Position Mod 1
+                        myint = Position - Frac
                         If Frac = 0 Then
                             arrLo = CDbl(VendorDT.Rows(myint - 1).Item("Rating").ToString)
                             arrHi = CDbl(VendorDT.Rows(myint).Item("Rating").ToString)
